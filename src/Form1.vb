@@ -123,7 +123,9 @@ Public Class Form1
         ' ポート入力値を取り込む
         res = GetReply()
         TextBoxReply.Text = res
-        ' The reply must be at least 6 characters long, with port B's two hex digits at index 4.
+        ' Port B's two hex digits are at index 4; a reply shorter than 6 characters (Nothing after a
+        ' timeout) leaves port B as it was.
+        If Len(res) < 6 Then Return
         TextBoxPortB.Text = res.Substring(4, 2)
     End Sub
 
@@ -168,8 +170,9 @@ Public Class Form1
         res = GetReply()
         TextBoxReply.Text = res
 
-        ' The reply must be at least 8 characters long, with the four hex digits of the reading at
-        ' index 4.
+        ' The four hex digits of the reading are at index 4; a reply shorter than 8 characters
+        ' (Nothing after a timeout) leaves the ADC reading as it was.
+        If Len(res) < 8 Then Return
         strVal = res.Substring(4, 4)
         ' Val("&H" + four hex digits) gives the reading, e.g. "0FFF" becomes 4095, the top of the
         ' 0..4095 range.

@@ -145,7 +145,7 @@ Public Class Form1
         ' 入力値の下１バイトを出力する
         s = "PO02" + TextBoxPortC.Text + vbCr
 
-        ' USBPIO24Test : Porbc Output 
+        ' USBPIO24Test : Portc Output 
         TextBoxCommand.Text = s
         SerialPort1.Write(s)
 
